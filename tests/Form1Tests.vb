@@ -25,7 +25,8 @@ Public Class Form1Tests
         Return True
     End Function
 
-    ' Runs Action, answering each message box with OK; returns their texts in order.
+    ' Runs Action, answering each message box with OK; returns their texts in order
+    ' (Mono's message box keeps its text in the field msgbox_text).
     Private Shared Function Messages(ByVal Action As Action) As List(Of String)
         Dim Texts As New List(Of String)
         Dim Answer As New Timer With {.Interval = 50}
