@@ -80,8 +80,9 @@ Public Class Form1
         Dim OnOff As Byte
 
         ErrCode = Sacomsw_In(Id, OnOff)
-        ' A read error closes the form, which stops further polling.
+        ' A read error stops polling before its message box, then closes the form.
         If ErrCode <> 0 Then
+            Timer1.Enabled = False
             ErrDisp(ErrCode)
             Me.Close()
             Exit Sub
