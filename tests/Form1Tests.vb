@@ -73,19 +73,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub RelayOnShowsImage0()
-        Dim Form As New Form1
-        Try
-            Assert.Empty(Messages(AddressOf Form.Show))
-            Form.RelayOn.PerformClick()
-            Assert.True(RunUntil(Function() Shows(Form, 0)))
-        Finally
-            Form.Close()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub RelayOffAfterRelayOnShowsImage1Again()
+    Public Sub RelayOnShowsImage0AndRelayOffImage1Again()
         Dim Form As New Form1
         Try
             Assert.Empty(Messages(AddressOf Form.Show))
